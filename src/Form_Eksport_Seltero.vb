@@ -84,15 +84,10 @@ Public Class Form_Eksport_Seltero
         Me.BackgroundImage = My.Resources.Resources.Czerwony
         Me.Refresh()
 
-        ' Clearing the ticks resets the header text directly instead of recounting. This header
-        ' text is what the other grid uses to tell whether this one has a selection.
         For Each row As DataGridViewRow In DGV_ZD.Rows
             row.Cells("DGV_DOK_ZD_check").Value = False
         Next
-
-        DGV_ZD.Columns("DGV_DOK_ZD_WARTOSC").HeaderText = "Wartość"
-        Button_Generuj_WZ.Enabled = False
-        Button_Generuj_WZ.Text = "Generuj" & vbNewLine & "WZ" & vbNewLine & vbNewLine & "Zaznacz ZD"
+        Policz_Wartosc_ZD()
         Me.BackgroundImage = My.Resources.Resources.Grad_niebieski_Jasny31
         Me.Refresh()
     End Sub
@@ -101,13 +96,10 @@ Public Class Form_Eksport_Seltero
         Me.BackgroundImage = My.Resources.Resources.Czerwony
         Me.Refresh()
 
-        ' Same reset for the WZ grid. Its header text is read by the ZD recount.
         For Each row As DataGridViewRow In DGV_WZ.Rows
             row.Cells("DGV_DOK_WZ_check").Value = False
         Next
-        DGV_WZ.Columns("DGV_DOK_WZ_WARTOSC").HeaderText = "Wartość"
-        Button_Generuj_Eksport_Seltero.Enabled = False
-        Button_Generuj_Eksport_Seltero.Text = "Generuj plik do Huzara" & vbNewLine & "Zaznacz WZ-tki"
+        Policz_Wartosc_WZ()
         Me.BackgroundImage = My.Resources.Resources.Grad_niebieski_Jasny31
         Me.Refresh()
     End Sub
@@ -165,16 +157,17 @@ Public Class Form_Eksport_Seltero
 
     Private Sub Policz_Wartosc_WZ()
         Dim wart As Double = 0
+        Dim ile As Integer = 0
         For Each row As DataGridViewRow In DGV_WZ.Rows
             ' An untouched check cell holds Nothing, which does not equal True, so such rows count
             ' as unticked.
             If row.Cells("DGV_DOK_WZ_check").Value = True Then
                 wart += row.Cells("DGV_DOK_WZ_WARTOSC").Value
+                ile += 1
             End If
         Next
-        ' The check uses the sum, not the count. Ticking only rows whose values add up to 0 leaves
-        ' the buttons disabled.
-        If wart <> 0 Then
+        ' The check uses the count of ticked rows, so rows worth 0 turn the buttons on too.
+        If ile <> 0 Then
             ' Spaces in the format group the thousands, and the total always shows two decimals.
             DGV_WZ.Columns("DGV_DOK_WZ_WARTOSC").HeaderText = "Wartość : " & vbNewLine & Format(wart, "### ### ### ##0.00")
             Button_Generuj_Eksport_Seltero.Enabled = True
@@ -188,7 +181,7 @@ Public Class Form_Eksport_Seltero
         ' The other grid's selection is detected only through its header text differing from
         ' "Wartość". Any change to that header text breaks the enabling of the remove-number
         ' button.
-        If wart <> 0 Or DGV_ZD.Columns("DGV_DOK_ZD_WARTOSC").HeaderText <> "Wartość" Then
+        If ile <> 0 Or DGV_ZD.Columns("DGV_DOK_ZD_WARTOSC").HeaderText <> "Wartość" Then
             Button_Usun_Nr.Enabled = True
             Button_Usun_Nr.Text = "Usuń nr" & vbNewLine & "pobrania"
         Else
@@ -199,12 +192,14 @@ Public Class Form_Eksport_Seltero
 
     Private Sub Policz_Wartosc_ZD()
         Dim wart As Double = 0
+        Dim ile As Integer = 0
         For Each row As DataGridViewRow In DGV_ZD.Rows
             If row.Cells("DGV_DOK_ZD_check").Value = True Then
                 wart += row.Cells("DGV_DOK_ZD_WARTOSC").Value
+                ile += 1
             End If
         Next
-        If wart <> 0 Then
+        If ile <> 0 Then
             DGV_ZD.Columns("DGV_DOK_ZD_WARTOSC").HeaderText = "Wartość : " & vbNewLine & Format(wart, "### ### ### ##0.00")
             Button_Generuj_WZ.Enabled = True
             Button_Generuj_WZ.Text = "Generuj" & vbNewLine & "WZ"
@@ -216,7 +211,7 @@ Public Class Form_Eksport_Seltero
         
         ' Mirrors the WZ side: the WZ header text stands in for the WZ selection state. Both grids
         ' must keep the exact "Wartość" reset text.
-        If wart <> 0 Or DGV_WZ.Columns("DGV_DOK_WZ_WARTOSC").HeaderText <> "Wartość" Then
+        If ile <> 0 Or DGV_WZ.Columns("DGV_DOK_WZ_WARTOSC").HeaderText <> "Wartość" Then
             Button_Usun_Nr.Enabled = True
             Button_Usun_Nr.Text = "Usuń nr" & vbNewLine & "pobrania"
         Else
@@ -373,8 +368,10 @@ Public Class Form_Eksport_Seltero
 
         ' In demo mode no file is written.
         If JK_Czy_Demo() = True Then Exit Sub
+        Generuj_Eksport_Seltero()
+    End Sub
 
-
+    Friend Sub Generuj_Eksport_Seltero()
         ' The file count follows from the two options. Separate TR adds 1. Single file adds 1,
         ' otherwise the tariff split adds 2. So TR+single gives 2, TR+split gives 3, single alone
         ' gives 1, and split alone gives 2.

@@ -33,6 +33,7 @@ Module GenerujDokumenty
         Environment.CurrentDirectory = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj_Sciezka_Optima
         My.Computer.FileSystem.CurrentDirectory = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj_Sciezka_Optima
 
+        Application = New CDNBase.ApplicationClass
         Application.LockApp(513, 5000, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value)
         Login = Application.Login(Opt_Login, Opt_Haslo, Opt_Baza, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value)
 
@@ -50,8 +51,6 @@ Module GenerujDokumenty
 
         Application.UnlockApp()
 
-        ' Application is created only once, when the module starts, so a later JK_OPT_Logowanie in
-        ' the same process would find it Nothing.
         Application = Nothing
 
         Call Form_Status_Dodaj_Opis("Wylogowano z Opt!my.", False, "", False, False)
