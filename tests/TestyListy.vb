@@ -95,13 +95,16 @@ Public Class TestyListy
                Assert.Equal("Wartość : " & vbNewLine & "   50,50", f.DGV_ZD.Columns("DGV_DOK_ZD_WARTOSC").HeaderText)
                f.Button7.PerformClick()
                Assert.Equal("Wartość : " & vbNewLine & "   250,00", f.DGV_WZ.Columns("DGV_DOK_WZ_WARTOSC").HeaderText)
-               ' Unticking all in both grids turns "Usuń nr" off.
-               f.Button5.PerformClick()
+               ' Unticking all in each grid leaves the buttons as a recount does.
+               f.Button2.PerformClick()
                Assert.True(f.Button_Usun_Nr.Enabled)
+               f.Button5.PerformClick()
+               Assert.False(f.Button_Usun_Nr.Enabled)
+               Assert.False(f.Button_Generuj_Eksport_Seltero.Enabled)
+               Kliknij(f.DGV_ZD, "DGV_DOK_ZD_check", 0)
                f.Button2.PerformClick()
                Assert.Equal("Wartość", f.DGV_ZD.Columns("DGV_DOK_ZD_WARTOSC").HeaderText)
                Assert.False(f.Button_Usun_Nr.Enabled)
-               Assert.False(f.Button_Generuj_Eksport_Seltero.Enabled)
            End Sub)
     End Sub
 
