@@ -109,10 +109,16 @@ Module Pomoc
                         End Function)
     End Function
 
-    Private Function Odpowiedz(ByVal Tytul As String, ByVal Klawisze As String) As String
-        Dim p = Process.Start(New ProcessStartInfo("timeout", "8 xdotool search --sync --onlyvisible --name ""^" & Tytul & "$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim okno As String = p.StandardOutput.ReadLine()
+    ''' <summary>The visible window whose whole title fits the pattern, waited for up to Sekundy; Nothing if none came.</summary>
+    Function Okno(ByVal Tytul As String, ByVal Sekundy As Integer) As String
+        Dim p = Process.Start(New ProcessStartInfo("timeout", Sekundy & " xdotool search --sync --onlyvisible --name ""^" & Tytul & "$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim id As String = p.StandardOutput.ReadLine()
         p.WaitForExit()
+        Return id
+    End Function
+
+    Private Function Odpowiedz(ByVal Tytul As String, ByVal Klawisze As String) As String
+        Dim okno As String = Pomoc.Okno(Tytul, 8)
         If okno Is Nothing Then Return Nothing
         Threading.Thread.Sleep(300)
         Dim tekst As String = Watek.Invoke(Function() String.Join("|", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Text = Tytul).SelectMany(Function(f) f.Controls.OfType(Of Label)).Select(Function(l) l.Text)))

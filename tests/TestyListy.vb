@@ -11,8 +11,7 @@ Public Class TestyListy
         Ui(Sub() JK_Eksport_Seltero.My.MyProject.Forms.Form_Eksport_Seltero = Nothing)
         Dim program = Process.Start("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "JKEksportSeltero.exe") & """")
         Try
-            Dim okno = Process.Start(New ProcessStartInfo("timeout", "30 xdotool search --sync --onlyvisible --name ""^Eksport_Seltero \[ver.1.0.0.0\]$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Assert.NotNull(okno.StandardOutput.ReadLine())
+            Assert.NotNull(Okno("Eksport_Seltero \[ver.1.0.0.0\]", 30))
         Finally
             program.Kill()
         End Try

@@ -61,7 +61,8 @@ Public Module Module_JK_Tabele
     ''' </summary>
     Private Function Na_PostgreSQL(ByVal Zapytanie As String) As String
         Zapytanie = Regex.Replace(Zapytanie, "\bISNULL\s*\(", "COALESCE(", RegexOptions.IgnoreCase)
-        Dim top As Match = Regex.Match(Zapytanie, "\bTOP\s*\(\s*(\d+)\s*\)", RegexOptions.IgnoreCase)
+        Dim wzorzec As New Regex("\bTOP\s*\(\s*(\d+)\s*\)", RegexOptions.IgnoreCase)
+        Dim top As Match = wzorzec.Match(Zapytanie)
         While top.Success
             Dim i As Integer = top.Index + top.Length
             Dim poziom As Integer = 0
@@ -71,7 +72,7 @@ Public Module Module_JK_Tabele
                 i += 1
             End While
             Zapytanie = Zapytanie.Substring(0, top.Index) & Zapytanie.Substring(top.Index + top.Length, i - top.Index - top.Length) & " LIMIT " & top.Groups(1).Value & Zapytanie.Substring(i)
-            top = Regex.Match(Zapytanie, "\bTOP\s*\(\s*(\d+)\s*\)", RegexOptions.IgnoreCase)
+            top = wzorzec.Match(Zapytanie)
         End While
         Return Zapytanie
     End Function
