@@ -308,7 +308,7 @@ Public Class Form_Eksport_Seltero
                 ' Removal writes an empty string rather than deleting the attribute. The list
                 ' filters use ISNULL(..., '') = '', so such documents show again as having no
                 ' number.
-                zapytanie = "UPDATE CDN.DokAtrybuty SET DAt_WartoscTxt='" & IIf(_Przypisz, TextBox_Numer_Wniosku_Eksport_Seltero.Text.Trim.Replace("'", "''"), "") & "' WHERE DAt_TrNId=" & dt.Rows(0).Item("TrN_TrNID")
+                zapytanie = "UPDATE CDN.DokAtrybuty SET DAt_WartoscTxt='" & IIf(_Przypisz, TextBox_Numer_Wniosku_Eksport_Seltero.Text.Trim.Replace("'", "''"), "") & "' WHERE DAt_Kod='NUMER_DTA' AND DAt_TrNId=" & dt.Rows(0).Item("TrN_TrNID")
             Else
                 ' When removing and no attribute exists, there is nothing to insert.
                 If _Przypisz = True Then
@@ -325,7 +325,7 @@ Public Class Form_Eksport_Seltero
             Dim dt_NR_DTA As DataTable = Tabela_Select("DAt_DAtId", "CDN.DokAtrybuty", "(DAt_Kod = 'NUMER_DTA') AND (DAt_TrNId = " & dt.Rows(0).Item("TrN_TrNID") & ")", "", False, 0)
             Dim zapytanie As String = ""
             If dt_NR_DTA.Rows.Count > 0 Then
-                zapytanie = "UPDATE CDN.DokAtrybuty SET DAt_WartoscTxt='" & IIf(_Przypisz, TextBox_Numer_Wniosku_Eksport_Seltero.Text.Trim.Replace("'", "''"), "") & "' WHERE DAt_TrNId=" & dt.Rows(0).Item("TrN_TrNID")
+                zapytanie = "UPDATE CDN.DokAtrybuty SET DAt_WartoscTxt='" & IIf(_Przypisz, TextBox_Numer_Wniosku_Eksport_Seltero.Text.Trim.Replace("'", "''"), "") & "' WHERE DAt_Kod='NUMER_DTA' AND DAt_TrNId=" & dt.Rows(0).Item("TrN_TrNID")
             Else
                 If _Przypisz = True Then
                     zapytanie = "INSERT INTO CDN.DokAtrybuty ( DAt_Kod, DAt_DeAId, DAt_WartoscTxt, DAt_TrNId) VALUES ('NUMER_DTA',7,'" & TextBox_Numer_Wniosku_Eksport_Seltero.Text.Trim.Replace("'", "''") & "'," & dt.Rows(0).Item("TrN_TrNID") & ")"

@@ -39,7 +39,8 @@ Public Class TestyNumer
 
     <Fact>
     Sub J5_Usuwa_numer_po_potwierdzeniu()
-        Przygotuj(Dokumenty & Nr(100, "STARY") & Nr(200, "STARY"))
+        ' Another attribute of the same documents keeps its value.
+        Przygotuj(Dokumenty & Nr(100, "STARY") & Nr(200, "STARY") & "INSERT INTO CDN.DokAtrybuty (DAt_Kod, DAt_DeAId, DAt_WartoscTxt, DAt_TrNId) VALUES ('INNY', 5, 'X', 100), ('INNY', 5, 'X', 200);")
         Ui(Sub()
                Forma().CheckBox_Bez_Numeru.Checked = False
                Forma().Button3.PerformClick()
@@ -49,7 +50,7 @@ Public Class TestyNumer
         Dim pytania = Uzytkownik("Uwaga!", "Return", "Uwaga!", "Return")
         Ui(Sub() Forma().Button_Usun_Nr.PerformClick())
         Assert.Null(pytania.Result(1))
-        Assert.Equal("100:,200:", Wartosci("DAt_TrNId || ':' || DAt_WartoscTxt", "CDN.DokAtrybuty", ""))
+        Assert.Equal("100:,100:X,200:,200:X", Wartosci("DAt_TrNId || ':' || DAt_WartoscTxt", "CDN.DokAtrybuty", ""))
         Ui(Sub() Assert.Equal(2, Forma().DGV_ZD.Rows.Count))
     End Sub
 End Class
