@@ -1,4 +1,4 @@
-' J7 the CSV files for Huzar, behind J9 the demo check.
+' The CSV files for Huzar, behind the demo check.
 Public Class TestyEksport
     Private Const WZ As String = "INSERT INTO CDN.TraNag (TrN_TrNID, TrN_NumerNr, TrN_NumerPelny, TrN_MagZrdId, TrN_WartoscZakupu, TrN_Bufor) VALUES (200, 1, 'WZ/1/2026', 2, 10, 1), (201, 2, 'WZ/2/2026', 2, 10, 1);"
     Private ReadOnly Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
@@ -20,7 +20,7 @@ Public Class TestyEksport
     End Function
 
     <Fact>
-    Sub J7_Zapisuje_plik_z_zaznaczonych_WZ()
+    Sub Zapisuje_plik_z_zaznaczonych_WZ()
         Przygotuj(WZ & Pozycja(200, 1, 3, "SAD0000000001") & Pozycja(201, 2, 1, "SAD0000000002"))
         Ui(Sub()
                Forma().TextBox_Numer_Wniosku_Eksport_Seltero.Text = "W1"
@@ -65,7 +65,7 @@ Public Class TestyEksport
     End Sub
 
     <Fact>
-    Sub J9_Wersja_demo_nie_zapisuje_pliku()
+    Sub Wersja_demo_nie_zapisuje_pliku()
         Przygotuj(WZ)
         Ui(Sub() Forma().Button4.PerformClick())
         Dim odpowiedzi = Uzytkownik("Wersja demonstracyjna", "Return", "Save As", "Escape")

@@ -1,4 +1,4 @@
-' J1 start, J2 list filters, J3 ticking, J8 colours: through the program's default form instance.
+' Start, list filters, ticking and colours: through the program's default form instance.
 
 Public Class TestyListy
     Private Const ZD_i_WZ As String = "INSERT INTO CDN.TraNag (TrN_TrNID, TrN_NumerNr, TrN_NumerPelny, TrN_MagZrdId, TrN_RazemNetto, TrN_WartoscZakupu, TrN_KursL, TrN_Bufor, TrN_ZwroconoCalaIlosc) VALUES " &
@@ -6,7 +6,7 @@ Public Class TestyListy
         "(200, 1, 'WZ/1/2026', 2, 0, 1000, 4, 1, 0), (201, 2, 'WZ/2/2026', 2, 0, 0, 1, 1, 0), (202, 3, 'WZ/3/2026', 2, 0, 9, 1, 0, 0), (203, 4, 'WZ/4/2026', 1, 0, 9, 1, 1, 0);"
 
     <Fact>
-    Sub J1_Start_laczy_i_wczytuje_listy()
+    Sub Start_laczy_i_wczytuje_listy()
         ' The program's own start opens its window (the tests' instance is closed first).
         Ui(Sub() JK_Eksport_Seltero.My.MyProject.Forms.Form_Eksport_Seltero = Nothing)
         Dim program = Process.Start("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "JKEksportSeltero.exe") & """")
@@ -28,7 +28,7 @@ Public Class TestyListy
     End Sub
 
     <Fact>
-    Sub J2_Filtry_wykluczaja_sie_a_odswiezenie_wczytuje()
+    Sub Filtry_wykluczaja_sie_a_odswiezenie_wczytuje()
         Przygotuj(ZD_i_WZ & Nr(100, "A'B") & Nr(200, "A'B") & Nr(201, "C"))
         Ui(Sub()
                Dim f = Forma()
@@ -53,7 +53,7 @@ Public Class TestyListy
     End Sub
 
     <Fact>
-    Sub J3_Zaznacz_wszystko_liczy_wartosc_i_wlacza_przyciski()
+    Sub Zaznacz_wszystko_liczy_wartosc_i_wlacza_przyciski()
         Przygotuj(ZD_i_WZ)
         Ui(Sub()
                Dim f = Forma()
@@ -108,7 +108,7 @@ Public Class TestyListy
     End Sub
 
     <Fact>
-    Sub J8_WZ_w_buforze_na_zielono()
+    Sub WZ_w_buforze_na_zielono()
         Przygotuj(ZD_i_WZ)
         Ui(Sub()
                Forma().DGV_WZ.Refresh()

@@ -1,10 +1,10 @@
-' J4 assigning and J5 removing the request number (attribute NUMER_DTA).
+' Assigning and removing the request number (attribute NUMER_DTA).
 Public Class TestyNumer
     Private Const Dokumenty As String = "INSERT INTO CDN.TraNag (TrN_TrNID, TrN_NumerNr, TrN_NumerPelny, TrN_MagZrdId, TrN_RazemNetto, TrN_Bufor) VALUES " &
         "(100, 1, 'ZD/1/2026', 1, 10, 0), (101, 2, 'ZD/2/2026', 1, 10, 0), (200, 1, 'WZ/1/2026', 2, 0, 1), (201, 2, 'WZ/2/2026', 2, 0, 1);"
 
     <Fact>
-    Sub J4_Przypisuje_numer_zaznaczonym()
+    Sub Przypisuje_numer_zaznaczonym()
         Przygotuj(Dokumenty)
         Ui(Sub()
                Dim f = Forma()
@@ -38,7 +38,7 @@ Public Class TestyNumer
     End Sub
 
     <Fact>
-    Sub J5_Usuwa_numer_po_potwierdzeniu()
+    Sub Usuwa_numer_po_potwierdzeniu()
         ' Another attribute of the same documents keeps its value.
         Przygotuj(Dokumenty & Nr(100, "STARY") & Nr(200, "STARY") & "INSERT INTO CDN.DokAtrybuty (DAt_Kod, DAt_DeAId, DAt_WartoscTxt, DAt_TrNId) VALUES ('INNY', 5, 'X', 100), ('INNY', 5, 'X', 200);")
         Ui(Sub()

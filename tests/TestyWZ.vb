@@ -1,4 +1,4 @@
-' J6 generating WZ drafts in Optima (the stand-in) from ticked ZD orders.
+' Generating WZ drafts in Optima (the stand-in) from ticked ZD orders.
 Public Class TestyWZ
     Private Const Zamowienia As String = "INSERT INTO CDN.TraNag (TrN_TrNID, TrN_NumerNr, TrN_NumerPelny, TrN_MagZrdId, TrN_RazemNetto, TrN_Bufor) VALUES " &
         "(100, 1, 'ZD/1/2026', 1, 10, 0), (101, 2, 'ZD/2/2026', 1, 10, 0), (102, 3, 'ZD/3/2026', 3, 10, 0);" &
@@ -10,7 +10,7 @@ Public Class TestyWZ
     End Function
 
     <Fact>
-    Sub J6_Generuje_WZ_z_zaznaczonych_ZD()
+    Sub Generuje_WZ_z_zaznaczonych_ZD()
         Przygotuj(Zamowienia)
         Ui(Sub()
                Dim f = Forma()
