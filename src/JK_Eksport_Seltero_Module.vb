@@ -1,5 +1,5 @@
-Imports ICDNBase
-Imports ICDNHlmn
+Imports CDNBase
+Imports CDNHlmn
 Module JK_Eksport_Seltero_Module
     ''' <summary>
     ''' One program-wide instance; every caller updates this same status window.
