@@ -506,7 +506,7 @@ Public Class Form_Eksport_Seltero
                 Dim pom_order_by As String = "TrE_TwrKod"
 
                 Dim dt_WZ_Elem As DataTable = Tabela_Select(pom_Pola, pom_tabela, pom_filtr, pom_order_by, False, 0)
-                Dim czy_bykl_z_dtw As Boolean = False
+                Dim czy_brak_SAD As Boolean = False
                 For Each row As DataRow In dt_WZ_Elem.Rows
                     Dim pom_wart As String = ""
                     ' A trimmed pom_ogl shorter than 10 characters is written as an empty field.
@@ -514,7 +514,7 @@ Public Class Form_Eksport_Seltero
                     ' untrimmed.
                     If row("pom_ogl").ToString.Trim.Length < 10 Then
                         pom_wart = ""
-                        czy_bykl_z_dtw = True
+                        czy_brak_SAD = True
                     Else
                         pom_wart = row("pom_ogl")
                     End If
@@ -530,7 +530,7 @@ Public Class Form_Eksport_Seltero
 
                 fs.Close()
                 ' Errors are reported only after the whole file has been written.
-                If czy_bykl_z_dtw = True Then
+                If czy_brak_SAD = True Then
                     JK_Komunikat(_Tlo.Standard, _Ikona.Information, "Status", "Eksport danych do pliku :" & "||" & file_path.Trim & "||wykonano ALE z błędami !||Sprawdź w pliku co jest nie tak !", "", _Button_Ikona.OK, "", _Button_Ikona.Brak, True, -1, Windows.Forms.DialogResult.OK, -1, "", _Button_Ikona.Brak, Nothing)
                 Else
                     JK_Komunikat(_Tlo.Zielony, _Ikona.Information, "Status", "Eksport danych do pliku :" & "||" & file_path.Trim & "||wykonano pomyślnie.", "", _Button_Ikona.OK, "", _Button_Ikona.Brak, True, -1, Windows.Forms.DialogResult.OK, -1, "", _Button_Ikona.Brak, Nothing)

@@ -11,7 +11,7 @@ Module GenerujDokumenty
     Dim Sesja As CDNBase.AdoSession
 
     Dim Dokumenty As CDNHlmn.DokumentyHaMag
-    Dim Podnioty As Object
+    Dim Podmiot As Object
     Dim Magazyny As CDNHlmn.Magazyny
 
     '_____________________________________________________________
@@ -66,7 +66,7 @@ Module GenerujDokumenty
         Dokumenty = Sesja.CreateObject("CDN.DokumentyHaMag", Nothing)
 
         ' The partner with code '_DTA' is looked up once per session and set on every document.
-        Podnioty = Sesja.CreateObject("CDN.Kontrahenci", Reflection.Missing.Value).Item("Knt_Kod = '_DTA' ")
+        Podmiot = Sesja.CreateObject("CDN.Kontrahenci", Reflection.Missing.Value).Item("Knt_Kod = '_DTA' ")
 
         Magazyny = Sesja.CreateObject("CDN.Magazyny", Nothing)
 
@@ -123,7 +123,7 @@ Module GenerujDokumenty
 
             t.DataWys = Now()
 
-            t.Podmiot = Podnioty
+            t.Podmiot = Podmiot
 
             t.MagazynZrodlowy = Mag_Docelowy
 
